@@ -284,9 +284,6 @@ Public Class TimerS
         If is準備中 Then
             Exit Sub
         End If
-        If Not ListBox分10.Focused Then
-            Exit Sub
-        End If
         If ListBox分10.SelectedIndex = -1 Then
             Exit Sub
         End If
