@@ -38,6 +38,8 @@ Public Class TimerS
     ''' again at the end so nothing plays or recalculates until Shown.
     ''' </summary>
     Private Sub KTimer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Load runs once: Mono raises it again each time ShowInTaskbar re-creates the window.
+        If Me.HeightSave <> 0 Then Exit Sub
         Dim caption As Integer = Windows.Forms.SystemInformation.CaptionHeight
         Me.HeightSave = Me.Height
         ' The collapsed height while counting ends at the top of the picker lists.
@@ -93,10 +95,10 @@ Public Class TimerS
         Next
         If 時間記録表現 <> "" Then Me.時間記録表現 = 時間記録表現
         If 起動命令.Contains("t") Then
-            'タスクトレイへ最小化
+            'タスクトレイへ最小化 (ShowInTaskbar first: Mono re-creates the window for it, dropping Minimized)
+            ShowInTaskbar = False
             WindowState = FormWindowState.Minimized
             NotifyIcon1.Visible = True
-            ShowInTaskbar = False
         ElseIf 起動命令.Contains("b") Then
             WindowState = FormWindowState.Minimized
             ShowInTaskbar = True
@@ -668,9 +670,9 @@ Public Class TimerS
         Close()
     End Sub
     Private Sub ToolStripMenuItemタスクトレイ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemタスクトレイ.Click
+        Me.ShowInTaskbar = False
         WindowState = FormWindowState.Minimized
         Me.NotifyIcon1.Visible = True
-        Me.ShowInTaskbar = False
     End Sub
 
 #Region "背景色"

@@ -47,9 +47,19 @@ Friend Module 起動
         app.GetType().GetProperty("InternalCommandLine", Flags).SetValue(app, New ReadOnlyCollection(Of String)(args))
         Dim form As Global.TimerS.TimerS = Global.TimerS.My.MyProject.Forms.TimerS
         form.Show()
-        Application.DoEvents()
+        Dim managed As Date = Now.AddMilliseconds(300)
+        待つ(Function() Now > managed)
         Return form
     End Function
+
+    ''' <summary>Lets the window manager answer: pumps events until done, three seconds at most.</summary>
+    Public Sub 待つ(ByVal done As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(3)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop Until done() OrElse Now > until
+    End Sub
 
     Public Sub Quit(ByVal form As Global.TimerS.TimerS)
         form.ToolStripMenuItem終了.PerformClick()
@@ -66,6 +76,16 @@ Friend Module 起動
         For i As Integer = 1 To times
             GetType(Timer).GetMethod("OnTick", Flags).Invoke(form.dpTimer, {EventArgs.Empty})
         Next
+    End Sub
+
+    ''' <summary>Runs answer once the modal dialog that the next call opens is up.</summary>
+    Public Sub 答える(ByVal answer As Action)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Dispose()
+                               answer()
+                           End Sub
+        t.Start()
     End Sub
 
     ''' <summary>What the media player stand-in was last told: the URL while playing, else "".</summary>
