@@ -32,9 +32,9 @@ Partial Class Form_ショートカット作成
         '
         'Label名前
         '
-        Me.Label名前.Location = New System.Drawing.Point(8, 12)
+        Me.Label名前.Location = New System.Drawing.Point(8, 10)
         Me.Label名前.Name = "Label名前"
-        Me.Label名前.Size = New System.Drawing.Size(44, 16)
+        Me.Label名前.Size = New System.Drawing.Size(44, 20)
         Me.Label名前.TabIndex = 0
         Me.Label名前.Text = "名前"
         '
