@@ -3,7 +3,6 @@
 ' standard error, so a run shows what would have been played.
 Namespace WMPLib
     Public Enum WMPPlayState
-        wmppsUndefined = 0
         wmppsStopped = 1
         wmppsPaused = 2
         wmppsPlaying = 3
@@ -13,7 +12,7 @@ Namespace WMPLib
         Public ReadOnly Property settings As New IWMPSettings
         Public ReadOnly Property controls As IWMPControls
         Public Property URL As String = ""
-        Public Property playState As WMPPlayState = WMPPlayState.wmppsUndefined
+        Public Property playState As WMPPlayState = WMPPlayState.wmppsStopped
 
         Public Sub New()
             controls = New IWMPControls(Me)
@@ -46,6 +45,5 @@ End Namespace
 
 Namespace AxWMPLib
     Public Class _WMPOCXEvents_PlayStateChangeEvent
-        Public newState As Integer
     End Class
 End Namespace
