@@ -17,7 +17,6 @@ Namespace WMPLib
         Public Sub New()
             controls = New IWMPControls(Me)
         End Sub
-
     End Class
 
     Public Class IWMPSettings
@@ -25,21 +24,21 @@ Namespace WMPLib
     End Class
 
     Public Class IWMPControls
-            Private ReadOnly player As WindowsMediaPlayer
+        Private ReadOnly player As WindowsMediaPlayer
 
-            Friend Sub New(ByVal player As WindowsMediaPlayer)
-                Me.player = player
-            End Sub
+        Friend Sub New(ByVal player As WindowsMediaPlayer)
+            Me.player = player
+        End Sub
 
-            Public Sub play()
-                player.playState = WMPPlayState.wmppsPlaying
-                Console.Error.WriteLine("WMPLib play: " & player.URL)
-            End Sub
+        Public Sub play()
+            player.playState = WMPPlayState.wmppsPlaying
+            Console.Error.WriteLine("WMPLib play: " & player.URL)
+        End Sub
 
-            Public Sub [stop]()
-                player.playState = WMPPlayState.wmppsStopped
-                Console.Error.WriteLine("WMPLib stop: " & player.URL)
-            End Sub
+        Public Sub [stop]()
+            player.playState = WMPPlayState.wmppsStopped
+            Console.Error.WriteLine("WMPLib stop: " & player.URL)
+        End Sub
     End Class
 End Namespace
 
