@@ -19,10 +19,11 @@ Public Class RuleTests
         ' An hour clears the minutes and seconds.
         選ぶ(form.ListBox時, 2)
         Assert.Equal("2時間 0分 alarm", form.TextBlock課題.Text)
-        ' 60 minutes and 60 seconds clear what lies above them.
+        ' 60 minutes and 60 seconds clear what lies above them, minutes already set included.
         選ぶ(form.ListBox分10, 60)
         Assert.Equal("60分 alarm", form.TextBlock課題.Text)
         選ぶ(form.ListBox時, 1)
+        選ぶ(form.ListBox分10, 20)
         選ぶ(form.ListBox秒10, 60)
         Assert.Equal("60秒 alarm", form.TextBlock課題.Text)
         Assert.Equal(0, form.ListBox時.SelectedIndex)
