@@ -33,7 +33,7 @@ Public Class TimerS
     End Sub
 
     ''' <summary>
-    ''' LlistFiles must run before 設定load, which keeps only names present in the combo. Saved
+    ''' ListFiles must run before 設定load, which keeps only names present in the combo. Saved
     ''' settings are read before 起動パラメータ解析 so command-line options override them. is準備中 is set True
     ''' again at the end so nothing plays or recalculates until Shown.
     ''' </summary>
@@ -47,7 +47,7 @@ Public Class TimerS
         Me.MediaPlayer.settings.autoStart = False
         ProgressBar1.Visible = False
         is準備中 = True
-        LlistFiles()
+        ListFiles()
         設定load()
         ListBox初期化()
         Me.時間記録表現 = My.Settings.時間記録表現
@@ -129,7 +129,7 @@ Public Class TimerS
     ''' index i is the file shown at combo index i. The folder must exist, since GetFiles throws
     ''' otherwise.
     ''' </summary>
-    Private Sub LlistFiles()
+    Private Sub ListFiles()
         Dim path As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "sound")
         Dim filePaths() As String = IO.Directory.GetFiles(path) 'ファイルのみ取得
         Dim filePath As String
