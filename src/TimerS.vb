@@ -15,7 +15,7 @@ Public Class TimerS
     Private 背景色 As Color
     Private is準備中 As Boolean = True
     Private HeightSave As Integer
-    Private 短縮Heit As Integer
+    Private 短縮Height As Integer
 
     Private 音paths As New List(Of String)
     Private 音path As String
@@ -43,7 +43,7 @@ Public Class TimerS
         Dim caption As Integer = Windows.Forms.SystemInformation.CaptionHeight
         Me.HeightSave = Me.Height
         ' The collapsed height while counting ends at the top of the picker lists.
-        Me.短縮Heit = ListBox時.Top + caption
+        Me.短縮Height = ListBox時.Top + caption
         Me.MediaPlayer.settings.autoStart = False
         ProgressBar1.Visible = False
         is準備中 = True
@@ -221,7 +221,7 @@ Public Class TimerS
 
         残り秒数 = 総秒数
 
-        Me.Height = Me.短縮Heit
+        Me.Height = Me.短縮Height
 
         ButtonSTART.Text = "STOP"
         ProgressBar1.Maximum = 総秒数
