@@ -448,7 +448,6 @@ Public Class TimerS
     ''' </summary>
     Private Sub ComboBox音の種別_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox音の種別.SelectedIndexChanged
         If is準備中 Then Exit Sub
-        Dim index As Integer = ComboBox音の種別.SelectedIndex
         設定記録()
         Me.音の種別 = ComboBox音の種別.SelectedItem
         設定呼出()
@@ -562,13 +561,10 @@ Public Class TimerS
     ''' With hour 1, minutes 30 and seconds 5 this returns "013005".
     ''' </summary>
     Private Function ListBox設定から時間記録表現() As String
-        Dim sec As Integer
-        Dim sstr As String = Val(ListBox時.SelectedIndex).ToString("00")
-        Dim b As Integer = get分()
-        Dim mstr As String = b.ToString("00")
-        sec = get秒()
-        Dim secstr As String = sec.ToString("00")
-        Return sstr & mstr & secstr
+        Dim hstr As String = ListBox時.SelectedIndex.ToString("00")
+        Dim mstr As String = get分().ToString("00")
+        Dim secstr As String = get秒().ToString("00")
+        Return hstr & mstr & secstr
     End Function
 
 #Region "設定data"
