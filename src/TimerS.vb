@@ -292,9 +292,9 @@ Public Class TimerS
 
         ' Picking tens rebuilds the ones list one above it, so 20 gives 21 to 29. Picking 60
         ' forces hours to 0, so 60 minutes is only reachable with no hours.
-        index = Val(ListBox分10.SelectedItem) + 1.0
+        index = Val(ListBox分10.SelectedItem) + 1
         ListBoxSet(ListBox分1, index, 1, 9)
-        If Val(ListBox分10.SelectedItem) = 60.0 Then
+        If Val(ListBox分10.SelectedItem) = 60 Then
             ListBox時.SelectedIndex = 0
         End If
         If ListBox分10.Focused Then
@@ -334,14 +334,14 @@ Public Class TimerS
             Exit Sub
         End If
         ' Choosing 60 seconds clears minutes and hours to zero.
-        If Val(ListBox秒10.SelectedItem) = 60.0 Then
+        If Val(ListBox秒10.SelectedItem) = 60 Then
             ListBox分10.SelectedIndex = 0
             ListBox時.SelectedIndex = 0
         End If
         If ListBox秒10.SelectedIndex = -1 Then
             Exit Sub
         End If
-        index = Val(ListBox秒10.SelectedItem) + 1.0
+        index = Val(ListBox秒10.SelectedItem) + 1
         ListBoxSet(ListBox秒1, index, 1, 9)
         ListBox秒1.SelectedIndex = -1
         秒設定()
