@@ -1,4 +1,4 @@
-''' <summary>One test a job of JOBS.md, through the TimerS form as the program starts it.</summary>
+''' <summary>One test a use of the program, through the TimerS form as the program starts it.</summary>
 Public Class JobTests
     Implements IDisposable
 

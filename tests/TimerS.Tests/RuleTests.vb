@@ -1,4 +1,4 @@
-''' <summary>The rules that the jobs rest on: the time lists, the time display, settingLIst.txt and the start options.</summary>
+''' <summary>The rules under the program's uses: the time lists, the time display, settingLIst.txt and the start options.</summary>
 Public Class RuleTests
     Implements IDisposable
 
